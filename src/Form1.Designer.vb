@@ -239,7 +239,7 @@ Partial Class Form1
         Me.Combobox2.Cursor = System.Windows.Forms.Cursors.Default
         Me.Combobox2.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Combobox2.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Combobox2.Items.AddRange(New Object() {"左下", "中下", "右下", "左中", "中中", "右中", "左上"})
+        Me.Combobox2.Items.AddRange(New Object() {"左下", "中下", "右下", "左中", "中中", "右中", "左上", "中上", "右上"})
         Me.Combobox2.Location = New System.Drawing.Point(37, 11)
         Me.Combobox2.Name = "Combobox2"
         Me.Combobox2.RightToLeft = System.Windows.Forms.RightToLeft.No

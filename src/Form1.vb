@@ -238,7 +238,7 @@ Public Class Form1
         ' Case True acts on the first button that is checked.
         Select Case True
             Case RadioButton1.Checked
-                strDate = String.Format(DateTime.Today, "YYYY/MM/DD")
+                strDate = Format(Date.Today, "yyyy/MM/dd")
             Case RadioButton2.Checked
                 strDate = Format(Date.Today, "yy/MM/dd")
             Case RadioButton3.Checked
@@ -278,6 +278,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Listbox_Add_Data()
+        Listbox_Save_data()
         Save_int()
         Application.Exit()
     End Sub
@@ -312,7 +313,7 @@ Public Class Form1
         Else
             strKugiri = " "
         End If
-        If Combobox1.Text = "" Then
+        If strWork = "" OrElse Combobox1.Text = "" Then
             strKugiri = ""
         Else
             strKugiri = " "
@@ -367,6 +368,16 @@ Public Class Form1
         Dim cd_x As Double, cd_y As Double
         Dim strCombobox2 As String = Combobox2.Text
         Dim cdp_x As Double, cdp_y As Double, cdd_x As Double, cdd_y As Double
+        Dim hcw_1_w As Double, w_1 As Double, h_1 As Double, s_x As Double, s_y As Double
+
+        hcw_1_w = Val(hcw(strCn))
+        h_1 = Val(hcd(strCn))
+        w_1 = StringLenth.Moji_Wide(TextBox1.Text, hcw_1_w, h_1)
+        s_x = Val(TextBox2.Text)
+        ' This is a vector of length w_1 at the chosen angle. For example, w_1 = 20 at 0 degrees
+        ' gives (20, 0), and at 90 degrees gives about (0, 20).
+        cdd_x = w_1 * Math.Cos(s_x * Math.PI / 180)
+        cdd_y = w_1 * Math.Sin(s_x * Math.PI / 180)
         Select Case strCombobox2
             Case "左下"
                 cdp_x = 0
@@ -404,16 +415,6 @@ Public Class Form1
             cdp_y = 0
         End If
 
-        Dim hcw_1_w As Double, w_1 As Double, h_1 As Double, s_x As Double, s_y As Double
-
-        hcw_1_w = Val(hcw(strCn))
-        h_1 = Val(hcd(strCn))
-        w_1 = StringLenth.Moji_Wide(TextBox1.Text, hcw_1_w, h_1)
-        s_x = Val(TextBox2.Text)
-        ' This is a vector of length w_1 at the chosen angle. For example, w_1 = 20 at 0 degrees
-        ' gives (20, 0), and at 90 degrees gives about (0, 20).
-        cdd_x = w_1 * Math.Cos(s_x * Math.PI / 180)
-        cdd_y = w_1 * Math.Sin(s_x * Math.PI / 180)
         ' New text goes at the point in hp1; replaced text keeps the origin of the existing ch
         ' line.
         If Not blnCh Then  ' 新規記入の時
@@ -431,6 +432,8 @@ Public Class Form1
         FileOpen(Fname2, strFilename & "temp.txt", OpenMode.Output)
         Print(Fname2, strWbuff.ToString)
         FileClose(Fname2)
+        Listbox_Add_Data()
+        Listbox_Save_data()
         Save_int()
         Application.Exit()
     End Sub
