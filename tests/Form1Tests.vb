@@ -1,6 +1,3 @@
-Imports System.IO
-Imports Xunit
-
 ''' <summary>
 ''' Each test runs Form1 as the host does: in a working folder holding jwc_temp.txt, with the
 ''' phrase history and settings files present so that no message box opens.
@@ -31,7 +28,7 @@ Public Class Form1Tests
         Return f.Controls.Find(strName, True)(0)
     End Function
 
-    ''' <summary>Starts with 日付 off and the phrase set, presses 実行 and returns temp.txt.</summary>
+    ''' <summary>Turns 日付 off, sets the phrase, presses 実行 and returns temp.txt.</summary>
     Private Function Execute(ByVal f As Form1, ByVal strPhrase As String) As String()
         Ctl(f, "CheckBox2").Checked = False
         f.Combobox1.Text = strPhrase
