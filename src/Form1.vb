@@ -77,8 +77,8 @@ Public Class Form1
         Try
             FileOpen(Fname, strFilename & "datein_tsN_int.dat", OpenMode.Input, OpenAccess.Read)
             strBuff = LineInput(Fname)
-            ' If the header line differs, no setting is applied. Only a missing file is caught; a
-            ' short file makes LineInput throw at the end of the file.
+            ' If the header line differs, no setting is applied. A short file, or an index that is out
+            ' of range, stops at that line and keeps the settings read so far.
             If strBuff = "datein_tsN_int" Then
                 strBuff = LineInput(Fname)
                 Combobox1.SelectedIndex = strBuff
@@ -115,6 +115,8 @@ Public Class Form1
 
         Catch ex As System.IO.FileNotFoundException
             MsgBox("【　datein_tsN_int.dat　】　がありません。", MsgBoxStyle.Information, Text)
+            FileClose(Fname)
+        Catch ex As Exception
             FileClose(Fname)
         End Try
     End Sub
@@ -214,7 +216,7 @@ Public Class Form1
                     Else
                         ' ch(3) and ch(4) are the direction vector of the text line. For example,
                         ' 10 and 10 give 45 degrees.
-                        dblKakudo = Math.Atan(Val(ch(4)) / Val(ch(3))) * 180 / Math.PI
+                        dblKakudo = Math.Atan2(Val(ch(4)), Val(ch(3))) * 180 / Math.PI
                     End If
                     TextBox2.Text = dblKakudo
                 ElseIf Jlg = "cc" Then

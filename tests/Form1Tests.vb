@@ -43,6 +43,9 @@ Public Class Form1Tests
         Assert.Equal("45", Ctl(f, "TextBox2").Text)
         Assert.Equal("右上", f.Combobox2.Text)
         f.Close()
+        f = Start(NewFolder(), "cn4" & vbCrLf & "ch 10 20 -10 0 ""old" & vbCrLf)
+        Assert.Equal("180", Ctl(f, "TextBox2").Text)
+        f.Close()
     End Sub
 
     <Fact>
