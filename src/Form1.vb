@@ -1,7 +1,7 @@
 Public Class Form1
 
     Dim strFilename As String
-    Dim hi As String, hs() As String
+    Dim hs() As String
     Dim hcw() As String, hcd() As String, hch() As String
     Dim hp1() As String, lg() As String
     Dim strWriteGLay As String
@@ -12,7 +12,6 @@ Public Class Form1
     Dim blnCh As Boolean, int_Moji_Count As Integer, lgp As String
     Dim strWbuff As New System.Text.StringBuilder
     Dim dblKakudo As Double
-    Dim Zero As Double = 0.00001
 
     Private Sub Form1_Load( _
         ByVal sender As System.Object, _
@@ -132,7 +131,6 @@ Public Class Form1
         Try
             fc = FreeFile()
             FileOpen(fc, strFilename & "jwc_temp.txt", OpenMode.Input)
-            Dim flg As Integer = 1
 
             While Not EOF(fc)
                 strBuff = LineInput(fc)
@@ -192,7 +190,7 @@ Public Class Form1
                         hcw(0) = cn0(1)
                         hch(0) = cn0(2)
                         hcd(0) = cn0(3)
-                        Combobox3.Text = Val(Mid(strBuff, 3, 2))
+                        Combobox3.Text = Jcn
                     ElseIf Jcn >= 1 AndAlso Jcn <= 10 Then
                         cn = Mid(strBuff, 3)
                         bln_cn0_Mark = False
@@ -310,11 +308,6 @@ Public Class Form1
             End If
             strWork = strWork & strKugiri & strHour
         End If
-        If strWork = "" Then
-            strKugiri = ""
-        Else
-            strKugiri = " "
-        End If
         If strWork = "" OrElse Combobox1.Text = "" Then
             strKugiri = ""
         Else
@@ -347,7 +340,7 @@ Public Class Form1
             Application.Exit()
             Exit Sub
         End If
-        Dim strCn, cdp, chr As String
+        Dim strCn As String
         ' lg(0) is the last lg line read, minus its "lg" key. For example, "lgA" gives Val("&hA")
         ' = 10.
         lgp = Mid(lg(0), 3)
@@ -362,15 +355,14 @@ Public Class Form1
             strWbuff.Append("cn" & int_cn & vbCrLf)    'setting cn
             strCn = int_cn
         Else
-            strCn = CInt("0")
+            strCn = "0"
             strWbuff.Append(strCn0 & vbCrLf)        'setting cn
         End If
 
         ' cscl 文字位置 origin from 2013/01/27         ’cdp=cscl ith=hp1
         Dim cd_x As Double, cd_y As Double
-        Dim strCombobox2 As String = Combobox2.Text
         Dim cdp_x As Double, cdp_y As Double, cdd_x As Double, cdd_y As Double
-        Dim hcw_1_w As Double, w_1 As Double, h_1 As Double, s_x As Double, s_y As Double
+        Dim hcw_1_w As Double, w_1 As Double, h_1 As Double, s_x As Double
 
         hcw_1_w = Val(hcw(strCn))
         h_1 = Val(hcd(strCn))
@@ -380,7 +372,7 @@ Public Class Form1
         ' gives (20, 0), and at 90 degrees gives about (0, 20).
         cdd_x = w_1 * Math.Cos(s_x * Math.PI / 180)
         cdd_y = w_1 * Math.Sin(s_x * Math.PI / 180)
-        Select Case strCombobox2
+        Select Case Combobox2.Text
             Case "左下"
                 cdp_x = 0
                 cdp_y = 0
