@@ -1,6 +1,6 @@
 Public Class Form1
 
-    Dim strFilename As String
+    Dim strFolder As String
     Dim hs() As String
     Dim hcw() As String, hcd() As String, hch() As String
     Dim hp1() As String, lg() As String
@@ -21,9 +21,9 @@ Public Class Form1
 
         ' 必要ならこの中に初期化コードを追加してください
 
-        strFilename = "D:\jww\test\"
+        strFolder = "D:\jww\test\"
         ' With an empty prefix, every file resolves against the working directory.
-        strFilename = ""
+        strFolder = ""
 
         '-------------------------------------以下追加部分
         LoadData()
@@ -46,7 +46,7 @@ Public Class Form1
     Private Sub Save_int()
         Dim Fname As Integer = FreeFile()
         Try
-            FileOpen(Fname, strFilename & "datein_tsN_int.dat", OpenMode.Output, OpenAccess.Write)
+            FileOpen(Fname, strFolder & "datein_tsN_int.dat", OpenMode.Output, OpenAccess.Write)
             PrintLine(Fname, "datein_tsN_int")
             PrintLine(Fname, Combobox1.SelectedIndex)
             PrintLine(Fname, Combobox2.SelectedIndex)
@@ -74,7 +74,7 @@ Public Class Form1
         Dim Fname As Integer = FreeFile()
         Dim strBuff As String
         Try
-            FileOpen(Fname, strFilename & "datein_tsN_int.dat", OpenMode.Input, OpenAccess.Read)
+            FileOpen(Fname, strFolder & "datein_tsN_int.dat", OpenMode.Input, OpenAccess.Read)
             strBuff = LineInput(Fname)
             ' If the header line differs, no setting is applied. A short file, or an index that is out
             ' of range, stops at that line and keeps the settings read so far.
@@ -130,7 +130,7 @@ Public Class Form1
 
         Try
             fc = FreeFile()
-            FileOpen(fc, strFilename & "jwc_temp.txt", OpenMode.Input)
+            FileOpen(fc, strFolder & "jwc_temp.txt", OpenMode.Input)
 
             While Not EOF(fc)
                 strBuff = LineInput(fc)
@@ -362,16 +362,16 @@ Public Class Form1
         ' cscl 文字位置 origin from 2013/01/27         ’cdp=cscl ith=hp1
         Dim cd_x As Double, cd_y As Double
         Dim cdp_x As Double, cdp_y As Double, cdd_x As Double, cdd_y As Double
-        Dim hcw_1_w As Double, w_1 As Double, h_1 As Double, s_x As Double
+        Dim dblWide As Double, dblLength As Double, dblKankaku As Double, dblAngle As Double
 
-        hcw_1_w = Val(hcw(strCn))
-        h_1 = Val(hcd(strCn))
-        w_1 = StringLenth.Moji_Wide(TextBox1.Text, hcw_1_w, h_1)
-        s_x = Val(TextBox2.Text)
-        ' This is a vector of length w_1 at the chosen angle. For example, w_1 = 20 at 0 degrees
-        ' gives (20, 0), and at 90 degrees gives about (0, 20).
-        cdd_x = w_1 * Math.Cos(s_x * Math.PI / 180)
-        cdd_y = w_1 * Math.Sin(s_x * Math.PI / 180)
+        dblWide = Val(hcw(strCn))
+        dblKankaku = Val(hcd(strCn))
+        dblLength = StringLenth.Moji_Wide(TextBox1.Text, dblWide, dblKankaku)
+        dblAngle = Val(TextBox2.Text)
+        ' This is a vector of length dblLength at the chosen angle. For example, dblLength = 20 at 0
+        ' degrees gives (20, 0), and at 90 degrees gives about (0, 20).
+        cdd_x = dblLength * Math.Cos(dblAngle * Math.PI / 180)
+        cdd_y = dblLength * Math.Sin(dblAngle * Math.PI / 180)
         Select Case Combobox2.Text
             Case "左下"
                 cdp_x = 0
@@ -423,7 +423,7 @@ Public Class Form1
         ' cscl 文字位置 from 2013/01/27
         Dim Fname2 As Integer = FreeFile()
         ' OpenMode.Output truncates any earlier temp.txt.
-        FileOpen(Fname2, strFilename & "temp.txt", OpenMode.Output)
+        FileOpen(Fname2, strFolder & "temp.txt", OpenMode.Output)
         Print(Fname2, strWbuff.ToString)
         FileClose(Fname2)
         Listbox_Add_Data()
@@ -436,7 +436,7 @@ Public Class Form1
         Dim Fname As Integer = FreeFile()
         Dim strBuff As String
         Try
-            FileOpen(Fname, strFilename & "datein_ts.dat", OpenMode.Input, OpenAccess.Read)
+            FileOpen(Fname, strFolder & "datein_ts.dat", OpenMode.Input, OpenAccess.Read)
             Do While Not EOF(Fname)
                 strBuff = LineInput(Fname)
                 Combobox1.Items.Add(strBuff)
@@ -473,15 +473,15 @@ Public Class Form1
     Public Sub Listbox_Save_data()
         Dim Fname As Integer = FreeFile()
         Dim i As Long
-        Dim nhh As Long
+        Dim lngLines As Long
         If Combobox1.Items.Count - 1 >= 10 Then
 
-            nhh = 10
+            lngLines = 10
         Else
-            nhh = Combobox1.Items.Count
+            lngLines = Combobox1.Items.Count
         End If
-        FileOpen(Fname, strFilename & "datein_ts.dat", OpenMode.Output)
-        For i = 0 To nhh - 1
+        FileOpen(Fname, strFolder & "datein_ts.dat", OpenMode.Output)
+        For i = 0 To lngLines - 1
             PrintLine(Fname, Combobox1.Items(CInt(i)))
         Next i
         FileClose(Fname)
